@@ -1,0 +1,6 @@
+Public Class Form1
+    Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
+        ApplicationUsers.Show()
+        Me.Hide()
+    End Sub
+End Class
