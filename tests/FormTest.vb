@@ -1,0 +1,91 @@
+Imports System.Reflection
+Imports System.Runtime.ExceptionServices
+Imports System.Threading
+Imports MySql.Data.MySqlClient
+
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>
+''' Runs each test on a thread of its own, which is then the program's UI thread with fresh default
+''' forms, against the SoftwarePiracy database. A test's users have ids that start with Id, and are
+''' deleted when it ends.
+''' </summary>
+Public MustInherit Class FormTest
+    Implements IDisposable
+
+    Protected ReadOnly Id As String = Guid.NewGuid().ToString("N").Substring(0, 12)
+
+    Protected Sub Sql(query As String, ParamArray values() As Object)
+        Using conn As New MySqlConnection("server=localhost;userid=root;database=SoftwarePiracy"),
+              command As New MySqlCommand(query, conn)
+            For i = 0 To values.Length - 1
+                command.Parameters.AddWithValue("@p" & i, values(i))
+            Next
+            conn.Open()
+            command.ExecuteNonQuery()
+        End Using
+    End Sub
+
+    Protected Sub AddUser(userid As String, username As String, email As String, activationkey As String)
+        Sql("insert into UserDetails (userid, username, email, activationkey) values (@p0, @p1, @p2, @p3)",
+            userid, username, email, activationkey)
+    End Sub
+
+    Protected Sub OnUiThread(body As Action)
+        Dim failure As ExceptionDispatchInfo = Nothing
+        Dim ui As New Thread(Sub()
+                                 Try
+                                     body()
+                                 Catch ex As Exception
+                                     failure = ExceptionDispatchInfo.Capture(ex)
+                                 Finally
+                                     For Each form In Application.OpenForms.Cast(Of Form).ToList()
+                                         form.Dispose()
+                                     Next
+                                 End Try
+                             End Sub)
+        ui.SetApartmentState(ApartmentState.STA)
+        ui.Start()
+        ui.Join()
+        failure?.Throw()
+    End Sub
+
+    ''' <summary>
+    ''' Clicks the button, closes each message box as it opens and returns their texts.
+    ''' </summary>
+    Protected Function Click(button As Button) As List(Of String)
+        Dim texts As New List(Of String)
+        Using timer As New System.Windows.Forms.Timer With {.Interval = 100}
+            AddHandler timer.Tick,
+                Sub()
+                    For Each box In Application.OpenForms.Cast(Of Form).Where(Function(f) f.GetType().Name = "MessageBoxForm").ToList()
+                        texts.Add(box.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(box))
+                        box.Close()
+                    Next
+                End Sub
+            timer.Start()
+            button.PerformClick()
+        End Using
+        Return texts
+    End Function
+
+    ''' <summary>
+    ''' Starts at Form1, as the program does, and opens ApplicationUsers with its button.
+    ''' </summary>
+    Protected Function OpenUsers() As ApplicationUsers
+        Dim main = Global.MobileAgent.My.MyProject.Forms.Form1
+        main.Show()
+        Assert.Empty(Click(main.Button1))
+        Return Global.MobileAgent.My.MyProject.Forms.ApplicationUsers
+    End Function
+
+    Protected Function GridRows(users As ApplicationUsers) As List(Of String())
+        Return users.DataGridView1.Rows.Cast(Of DataGridViewRow).Where(Function(r) Not r.IsNewRow).
+            Select(Function(r) r.Cells.Cast(Of DataGridViewCell).Select(Function(c) CStr(c.Value)).ToArray()).
+            Where(Function(cells) cells(2).StartsWith(Id)).ToList()
+    End Function
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Sql("delete from UserDetails where userid like concat(@p0, '%')", Id)
+    End Sub
+End Class

@@ -1,0 +1,19 @@
+Public Class StartTests
+    Inherits FormTest
+
+    <Fact>
+    Public Sub Form1OpensApplicationUsersAndSignOutBringsItBack()
+        OnUiThread(
+            Sub()
+                Dim users = OpenUsers()
+                Dim main = Global.MobileAgent.My.MyProject.Forms.Form1
+                Assert.True(users.Visible)
+                Assert.False(main.Visible)
+
+                Assert.Empty(Click(users.Button1))
+                Assert.True(users.IsDisposed)
+                Assert.True(main.Visible)
+                Assert.Same(main, Global.MobileAgent.My.MyProject.Forms.Form1)
+            End Sub)
+    End Sub
+End Class
