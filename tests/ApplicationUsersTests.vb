@@ -24,7 +24,7 @@ Public Class ApplicationUsersTests
         OnUiThread(
             Sub()
                 Dim users = OpenUsers()
-                users.ComboBox1.SelectedItem = Id & "b"
+                Assert.Empty(MessagesOf(Sub() users.ComboBox1.SelectedItem = Id & "b"))
                 Assert.Equal(Id & "b", users.txtbox_userid.Text)
                 Assert.Equal("bob", users.txtbox_username.Text)
                 Assert.Equal("bob@example.org", users.txtbox_useremail.Text)
@@ -39,11 +39,11 @@ Public Class ApplicationUsersTests
         OnUiThread(
             Sub()
                 Dim users = OpenUsers()
-                users.ComboBox1.SelectedItem = Id & "a"
+                Assert.Empty(MessagesOf(Sub() users.ComboBox1.SelectedItem = Id & "a"))
                 users.txtbox_username.Text = "alicia"
                 users.txtbox_useremail.Text = "alicia@example.org"
                 users.txtbox_activationcode.Text = "KEY-C"
-                Assert.Equal({"User Details Updated"}, Click(users.Button2))
+                Assert.Equal({"User Details Updated"}, MessagesOf(AddressOf users.Button2.PerformClick))
                 Assert.Equal({({"alicia", "alicia@example.org", Id & "a", "KEY-C"}), ({"bob", "bob@example.org", Id & "b", "KEY-B"})},
                              GridRows(users).OrderBy(Function(r) r(2)))
             End Sub)
@@ -55,11 +55,11 @@ Public Class ApplicationUsersTests
         OnUiThread(
             Sub()
                 Dim users = OpenUsers()
-                users.ComboBox1.SelectedItem = Id & "a"
+                Assert.Empty(MessagesOf(Sub() users.ComboBox1.SelectedItem = Id & "a"))
                 users.txtbox_username.Text = "alicia"
                 users.txtbox_activationcode.Text = ""
-                Assert.Equal({"Please Fill All Details to Continue"}, Click(users.Button2))
-                Assert.Empty(Click(users.Button4))
+                Assert.Equal({"Please Fill All Details to Continue"}, MessagesOf(AddressOf users.Button2.PerformClick))
+                Assert.Empty(MessagesOf(AddressOf users.Button4.PerformClick))
                 Assert.Equal({({"alice", "alice@example.org", Id & "a", "KEY-A"})}, GridRows(users))
             End Sub)
     End Sub
@@ -71,8 +71,8 @@ Public Class ApplicationUsersTests
         OnUiThread(
             Sub()
                 Dim users = OpenUsers()
-                users.ComboBox1.SelectedItem = Id & "a"
-                Assert.Equal({"User Deleted"}, Click(users.Button5))
+                Assert.Empty(MessagesOf(Sub() users.ComboBox1.SelectedItem = Id & "a"))
+                Assert.Equal({"User Deleted"}, MessagesOf(AddressOf users.Button5.PerformClick))
                 Assert.Equal({({"bob", "bob@example.org", Id & "b", "KEY-B"})}, GridRows(users))
             End Sub)
     End Sub
@@ -84,7 +84,7 @@ Public Class ApplicationUsersTests
                 Dim users = OpenUsers()
                 AddUser(Id & "a", "alice", "alice@example.org", "KEY-A")
                 Assert.Empty(GridRows(users))
-                Assert.Empty(Click(users.Button4))
+                Assert.Empty(MessagesOf(AddressOf users.Button4.PerformClick))
                 Assert.Equal({({"alice", "alice@example.org", Id & "a", "KEY-A"})}, GridRows(users))
             End Sub)
     End Sub

@@ -44,16 +44,18 @@ Public MustInherit Class FormTest
                                      Next
                                  End Try
                              End Sub)
+        ui.IsBackground = True
         ui.SetApartmentState(ApartmentState.STA)
         ui.Start()
-        ui.Join()
+        Assert.True(ui.Join(TimeSpan.FromMinutes(1)), "The forms did not return within a minute.")
         failure?.Throw()
     End Sub
 
     ''' <summary>
-    ''' Clicks the button, closes each message box as it opens and returns their texts.
+    ''' Does what a user does, closes each message box as it opens and returns their texts (Mono's
+    ''' message box is a form that keeps its text in msgbox_text).
     ''' </summary>
-    Protected Function Click(button As Button) As List(Of String)
+    Protected Function MessagesOf(action As Action) As List(Of String)
         Dim texts As New List(Of String)
         Using timer As New System.Windows.Forms.Timer With {.Interval = 100}
             AddHandler timer.Tick,
@@ -64,7 +66,7 @@ Public MustInherit Class FormTest
                     Next
                 End Sub
             timer.Start()
-            button.PerformClick()
+            action()
         End Using
         Return texts
     End Function
@@ -75,7 +77,7 @@ Public MustInherit Class FormTest
     Protected Function OpenUsers() As ApplicationUsers
         Dim main = Global.MobileAgent.My.MyProject.Forms.Form1
         main.Show()
-        Assert.Empty(Click(main.Button1))
+        Assert.Empty(MessagesOf(AddressOf main.Button1.PerformClick))
         Return Global.MobileAgent.My.MyProject.Forms.ApplicationUsers
     End Function
 

@@ -10,7 +10,7 @@ Public Class StartTests
                 Assert.True(users.Visible)
                 Assert.False(main.Visible)
 
-                Assert.Empty(Click(users.Button1))
+                Assert.Empty(MessagesOf(AddressOf users.Button1.PerformClick))
                 Assert.True(users.IsDisposed)
                 Assert.True(main.Visible)
                 Assert.Same(main, Global.MobileAgent.My.MyProject.Forms.Form1)
