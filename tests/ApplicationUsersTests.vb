@@ -3,77 +3,72 @@ Public Class ApplicationUsersTests
 
     <Fact>
     Public Sub OpeningListsTheUsersInTheGridAndTheirIdsInTheList()
-        AddUser(Id & "a", "alice", "alice@example.org", "KEY-A")
-        AddUser(Id & "b", "bob", "bob@example.org", "KEY-B")
+        AddUser(Alice)
+        AddUser(Bob)
         OnUiThread(
             Sub()
                 Dim users = OpenUsers()
                 Assert.Equal({"username", "email", "userid", "activationkey"},
                              users.DataGridView1.Columns.Cast(Of DataGridViewColumn).Select(Function(c) c.HeaderText))
-                Assert.Equal({({"alice", "alice@example.org", Id & "a", "KEY-A"}), ({"bob", "bob@example.org", Id & "b", "KEY-B"})},
-                             GridRows(users).OrderBy(Function(r) r(2)))
-                Assert.Contains(Id & "a", users.ComboBox1.Items.Cast(Of String))
-                Assert.Contains(Id & "b", users.ComboBox1.Items.Cast(Of String))
+                Assert.Equal({Alice, Bob}, GridRows(users))
+                Assert.Contains(Alice(2), users.ComboBox1.Items.Cast(Of String))
+                Assert.Contains(Bob(2), users.ComboBox1.Items.Cast(Of String))
             End Sub)
     End Sub
 
     <Fact>
     Public Sub ChoosingAnIdFillsTheBoxesWithThatUser()
-        AddUser(Id & "a", "alice", "alice@example.org", "KEY-A")
-        AddUser(Id & "b", "bob", "bob@example.org", "KEY-B")
+        AddUser(Alice)
+        AddUser(Bob)
         OnUiThread(
             Sub()
                 Dim users = OpenUsers()
-                Assert.Empty(MessagesOf(Sub() users.ComboBox1.SelectedItem = Id & "b"))
-                Assert.Equal(Id & "b", users.txtbox_userid.Text)
-                Assert.Equal("bob", users.txtbox_username.Text)
-                Assert.Equal("bob@example.org", users.txtbox_useremail.Text)
-                Assert.Equal("KEY-B", users.txtbox_activationcode.Text)
+                Assert.Empty(MessagesOf(Sub() users.ComboBox1.SelectedItem = Bob(2)))
+                Assert.Equal(Bob, {users.txtbox_username.Text, users.txtbox_useremail.Text, users.txtbox_userid.Text, users.txtbox_activationcode.Text})
             End Sub)
     End Sub
 
     <Fact>
     Public Sub UpdateWritesTheChosenUserAndTheGridShowsIt()
-        AddUser(Id & "a", "alice", "alice@example.org", "KEY-A")
-        AddUser(Id & "b", "bob", "bob@example.org", "KEY-B")
+        AddUser(Alice)
+        AddUser(Bob)
         OnUiThread(
             Sub()
                 Dim users = OpenUsers()
-                Assert.Empty(MessagesOf(Sub() users.ComboBox1.SelectedItem = Id & "a"))
+                Assert.Empty(MessagesOf(Sub() users.ComboBox1.SelectedItem = Alice(2)))
                 users.txtbox_username.Text = "alicia"
                 users.txtbox_useremail.Text = "alicia@example.org"
                 users.txtbox_activationcode.Text = "KEY-C"
                 Assert.Equal({"User Details Updated"}, MessagesOf(AddressOf users.Button2.PerformClick))
-                Assert.Equal({({"alicia", "alicia@example.org", Id & "a", "KEY-C"}), ({"bob", "bob@example.org", Id & "b", "KEY-B"})},
-                             GridRows(users).OrderBy(Function(r) r(2)))
+                Assert.Equal({({"alicia", "alicia@example.org", Alice(2), "KEY-C"}), Bob}, GridRows(users))
             End Sub)
     End Sub
 
     <Fact>
     Public Sub UpdateWithAnEmptyBoxAsksForAllDetailsAndChangesNothing()
-        AddUser(Id & "a", "alice", "alice@example.org", "KEY-A")
+        AddUser(Alice)
         OnUiThread(
             Sub()
                 Dim users = OpenUsers()
-                Assert.Empty(MessagesOf(Sub() users.ComboBox1.SelectedItem = Id & "a"))
+                Assert.Empty(MessagesOf(Sub() users.ComboBox1.SelectedItem = Alice(2)))
                 users.txtbox_username.Text = "alicia"
                 users.txtbox_activationcode.Text = ""
                 Assert.Equal({"Please Fill All Details to Continue"}, MessagesOf(AddressOf users.Button2.PerformClick))
                 Assert.Empty(MessagesOf(AddressOf users.Button4.PerformClick))
-                Assert.Equal({({"alice", "alice@example.org", Id & "a", "KEY-A"})}, GridRows(users))
+                Assert.Equal({Alice}, GridRows(users))
             End Sub)
     End Sub
 
     <Fact>
     Public Sub DeleteRemovesTheChosenUserFromTheGrid()
-        AddUser(Id & "a", "alice", "alice@example.org", "KEY-A")
-        AddUser(Id & "b", "bob", "bob@example.org", "KEY-B")
+        AddUser(Alice)
+        AddUser(Bob)
         OnUiThread(
             Sub()
                 Dim users = OpenUsers()
-                Assert.Empty(MessagesOf(Sub() users.ComboBox1.SelectedItem = Id & "a"))
+                Assert.Empty(MessagesOf(Sub() users.ComboBox1.SelectedItem = Alice(2)))
                 Assert.Equal({"User Deleted"}, MessagesOf(AddressOf users.Button5.PerformClick))
-                Assert.Equal({({"bob", "bob@example.org", Id & "b", "KEY-B"})}, GridRows(users))
+                Assert.Equal({Bob}, GridRows(users))
             End Sub)
     End Sub
 
@@ -82,10 +77,10 @@ Public Class ApplicationUsersTests
         OnUiThread(
             Sub()
                 Dim users = OpenUsers()
-                AddUser(Id & "a", "alice", "alice@example.org", "KEY-A")
+                AddUser(Alice)
                 Assert.Empty(GridRows(users))
                 Assert.Empty(MessagesOf(AddressOf users.Button4.PerformClick))
-                Assert.Equal({({"alice", "alice@example.org", Id & "a", "KEY-A"})}, GridRows(users))
+                Assert.Equal({Alice}, GridRows(users))
             End Sub)
     End Sub
 End Class

@@ -26,9 +26,12 @@ Public MustInherit Class FormTest
         End Using
     End Sub
 
-    Protected Sub AddUser(userid As String, username As String, email As String, activationkey As String)
-        Sql("insert into UserDetails (userid, username, email, activationkey) values (@p0, @p1, @p2, @p3)",
-            userid, username, email, activationkey)
+    ''' <summary>Two users, as the grid shows them: username, email, userid, activationkey.</summary>
+    Protected ReadOnly Alice As String() = {"alice", "alice@example.org", Id & "a", "KEY-A"}
+    Protected ReadOnly Bob As String() = {"bob", "bob@example.org", Id & "b", "KEY-B"}
+
+    Protected Sub AddUser(row As String())
+        Sql("insert into UserDetails (username, email, userid, activationkey) values (@p0, @p1, @p2, @p3)", row)
     End Sub
 
     Protected Sub OnUiThread(body As Action)
@@ -84,7 +87,7 @@ Public MustInherit Class FormTest
     Protected Function GridRows(users As ApplicationUsers) As List(Of String())
         Return users.DataGridView1.Rows.Cast(Of DataGridViewRow).Where(Function(r) Not r.IsNewRow).
             Select(Function(r) r.Cells.Cast(Of DataGridViewCell).Select(Function(c) CStr(c.Value)).ToArray()).
-            Where(Function(cells) cells(2).StartsWith(Id)).ToList()
+            Where(Function(cells) cells(2).StartsWith(Id)).OrderBy(Function(cells) cells(2)).ToList()
     End Function
 
     Public Sub Dispose() Implements IDisposable.Dispose
