@@ -15,8 +15,7 @@ Public Class ApplicationUsers
             MessageBox.Show("Please Fill All Details to Continue")
         Else
             MysqlConn = New MySqlConnection
-            MysqlConn.ConnectionString = "server=localhost;userid=root;
-                      database=SoftwarePiracy"
+            MysqlConn.ConnectionString = My.Settings.SoftwarePiracyConnectionString
             Try
                 MysqlConn.Open()
                 Dim reader As MySqlDataReader
@@ -54,8 +53,7 @@ Public Class ApplicationUsers
         ' the shared field.
         load_table()
         MysqlConn = New MySqlConnection
-        MysqlConn.ConnectionString = "server=localhost;userid=root;
-                      database=SoftwarePiracy"
+        MysqlConn.ConnectionString = My.Settings.SoftwarePiracyConnectionString
         Try
             MysqlConn.Open()
             Dim reader As MySqlDataReader
@@ -86,8 +84,7 @@ Public Class ApplicationUsers
             MessageBox.Show("Please Fill All Details to Continue")
         Else
             MysqlConn = New MySqlConnection
-            MysqlConn.ConnectionString = "server=localhost;userid=root;
-                      database=SoftwarePiracy"
+            MysqlConn.ConnectionString = My.Settings.SoftwarePiracyConnectionString
             Try
                 MysqlConn.Open()
                 Dim reader As MySqlDataReader
@@ -116,8 +113,7 @@ Public Class ApplicationUsers
 
     Private Sub Button3_Click(sender As Object, e As EventArgs)
         MysqlConn = New MySqlConnection
-        MysqlConn.ConnectionString = "server=localhost;userid=root;
-                      database=SoftwarePiracy"
+        MysqlConn.ConnectionString = My.Settings.SoftwarePiracyConnectionString
         Try
             MysqlConn.Open()
             Dim reader As MySqlDataReader
@@ -146,8 +142,7 @@ Public Class ApplicationUsers
 
     Private Sub ComboBox1_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ComboBox1.SelectedIndexChanged
         MysqlConn = New MySqlConnection
-        MysqlConn.ConnectionString = "server=localhost;userid=root;
-                      database=SoftwarePiracy"
+        MysqlConn.ConnectionString = My.Settings.SoftwarePiracyConnectionString
         Try
             MysqlConn.Open()
             Dim reader As MySqlDataReader
@@ -183,8 +178,7 @@ Public Class ApplicationUsers
     ''' </summary>
     Private Sub load_table()
         MysqlConn = New MySqlConnection
-        MysqlConn.ConnectionString = "server=localhost;userid=root;
-                      database=SoftwarePiracy"
+        MysqlConn.ConnectionString = My.Settings.SoftwarePiracyConnectionString
         Dim reader As MySqlDataReader
         Dim adapter As New MySqlDataAdapter
         Dim table As New DataTable
@@ -215,8 +209,7 @@ Public Class ApplicationUsers
     ''' </summary>
     Private Sub Button4_Click(sender As Object, e As EventArgs) Handles Button4.Click
         MysqlConn = New MySqlConnection
-        MysqlConn.ConnectionString = "server=localhost;userid=root;
-                      database=SoftwarePiracy"
+        MysqlConn.ConnectionString = My.Settings.SoftwarePiracyConnectionString
         Dim reader As MySqlDataReader
         Dim adapter As New MySqlDataAdapter
         Dim table As New DataTable
