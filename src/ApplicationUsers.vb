@@ -98,7 +98,7 @@ Public Class ApplicationUsers
                 command.Parameters.AddWithValue("@email", txtbox_useremail.Text)
                 command.Parameters.AddWithValue("@activationkey", txtbox_activationcode.Text)
                 reader = command.ExecuteReader
-                MessageBox.Show("User Details Updated")
+                MessageBox.Show(If(reader.RecordsAffected = 0, "User Not Found", "User Details Updated"))
                 MysqlConn.Close()
                 load_table()
 
