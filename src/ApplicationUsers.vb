@@ -48,6 +48,10 @@ Public Class ApplicationUsers
         Form1.Show()
     End Sub
 
+    Private Sub ApplicationUsers_FormClosed(sender As Object, e As FormClosedEventArgs) Handles MyBase.FormClosed
+        Form1.Show()
+    End Sub
+
     Private Sub ApplicationUsers_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         ' The grid is loaded first, and its connection is disposed before this one replaces it in
         ' the shared field.

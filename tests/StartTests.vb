@@ -2,7 +2,7 @@ Public Class StartTests
     Inherits FormTest
 
     <Fact>
-    Public Sub Form1OpensApplicationUsersAndSignOutBringsItBack()
+    Public Sub Form1OpensApplicationUsersAndSignOutOrClosingBringsItBack()
         OnUiThread(
             Sub()
                 Dim users = OpenUsers()
@@ -14,6 +14,10 @@ Public Class StartTests
                 Assert.True(users.IsDisposed)
                 Assert.True(main.Visible)
                 Assert.Same(main, Global.MobileAgent.My.MyProject.Forms.Form1)
+
+                users = OpenUsers()
+                users.Close()
+                Assert.True(main.Visible)
             End Sub)
     End Sub
 End Class
