@@ -183,7 +183,6 @@ Public Class ApplicationUsers
     Private Sub load_table()
         MysqlConn = New MySqlConnection
         MysqlConn.ConnectionString = My.Settings.SoftwarePiracyConnectionString
-        Dim reader As MySqlDataReader
         Dim adapter As New MySqlDataAdapter
         Dim table As New DataTable
         Dim bs As New BindingSource
@@ -214,7 +213,6 @@ Public Class ApplicationUsers
     Private Sub Button4_Click(sender As Object, e As EventArgs) Handles Button4.Click
         MysqlConn = New MySqlConnection
         MysqlConn.ConnectionString = My.Settings.SoftwarePiracyConnectionString
-        Dim reader As MySqlDataReader
         Dim adapter As New MySqlDataAdapter
         Dim table As New DataTable
         Dim bs As New BindingSource
