@@ -16,7 +16,7 @@ Public MustInherit Class FormTest
     Protected ReadOnly Id As String = Guid.NewGuid().ToString("N").Substring(0, 12)
 
     Protected Sub Sql(query As String, ParamArray values() As Object)
-        Using conn As New MySqlConnection("server=localhost;userid=root;database=SoftwarePiracy"),
+        Using conn As New MySqlConnection(Global.MobileAgent.My.MySettings.Default.SoftwarePiracyConnectionString),
               command As New MySqlCommand(query, conn)
             For i = 0 To values.Length - 1
                 command.Parameters.AddWithValue("@p" & i, values(i))
